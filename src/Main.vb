@@ -1,0 +1,65 @@
+Imports System.IO
+Imports System.Net
+
+Public Class Main
+    Dim lines() As String
+    Public link As String = ""
+    Public save As String = ""
+    Public fname As String = ""
+    Private Sub Checking_Click(sender As Object, e As EventArgs) Handles CheckButton.Click
+        If My.Computer.Network.IsAvailable Then
+            CheckButton.Enabled = False
+            Dim strUrl As String = "https://updates.example/UpdatesPack/master/programs"
+            Dim strd As String
+            Dim client As WebClient = New WebClient()
+            strd = client.DownloadString(strUrl)
+            ' The download is saved to data.txt and read back as an array of lines.
+            File.WriteAllText(Application.StartupPath & "\data.txt", strd)
+            lines = IO.File.ReadAllLines(Application.StartupPath & "\data.txt")
+
+            programslist.Items.Clear()
+
+            For i As Integer = 0 To CInt(lines.Length / 6 - 1)
+                programslist.Items.Add(lines(i * 6))
+            Next
+            CheckButton.Enabled = True
+        Else
+            MsgBox("Please check your internet connection!", MsgBoxStyle.Critical, "Internet access is Required!")
+            CheckButton.Enabled = True
+        End If
+    End Sub
+
+    Private Sub programslist_SelectedIndexChanged(sender As Object, e As EventArgs) Handles programslist.SelectedIndexChanged
+        ' Clearing the list in Checking_Click raises this event with no items, and this check
+        ' skips it.
+        If programslist.Items.Count > 0 Then
+            Dim strnm As Integer = CInt(programslist.SelectedIndex)
+            ' Offsets 1 to 5 of a record hold the description, build, link, file name and icon
+            ' URL, in that order.
+            desctext.Text = lines(strnm * 6 + 1)
+            latestbuildlabel.Text = "Latest Build: " & lines(strnm * 6 + 2).ToString
+            link = lines(strnm * 6 + 3).ToString
+            fname = lines(strnm * 6 + 4).ToString
+
+            Dim client As WebClient = New WebClient()
+            Dim Bytes() As Byte = client.DownloadData(lines(strnm * 6 + 5))
+            Dim ms As MemoryStream = New MemoryStream(Bytes)
+            iconpicture.BackgroundImage = New Bitmap(ms)
+        End If
+    End Sub
+
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        If link <> "" Then
+            If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                save = FolderBrowserDialog1.SelectedPath
+                ' ShowDialog blocks, so the folder opens only after this dialog closes.
+                updateform.ShowDialog()
+                If CheckBox1.Checked Then
+                    Process.Start(save)
+                End If
+            End If
+        Else
+            MsgBox("Invalid link." & vbNewLine & "Please check the software group or contact the administrator", MsgBoxStyle.Critical, "Error")
+        End If
+    End Sub
+End Class
