@@ -9,7 +9,7 @@ Public Class Main
     Private Sub Checking_Click(sender As Object, e As EventArgs) Handles CheckButton.Click
         If My.Computer.Network.IsAvailable Then
             CheckButton.Enabled = False
-            Dim strUrl As String = "https://updates.example/UpdatesPack/master/programs"
+            Dim strUrl As String = My.Settings.ProgramsUrl
             Dim strd As String
             Dim client As WebClient = New WebClient()
             strd = client.DownloadString(strUrl)

@@ -43,6 +43,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://updates.example/UpdatesPack/master/programs")>  _
+        Public ReadOnly Property ProgramsUrl() As String
+            Get
+                Return CType(Me("ProgramsUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
