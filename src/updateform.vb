@@ -5,7 +5,6 @@ Public Class updateform
     Dim WithEvents client As WebClient
 
     Private Sub updateform_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        ProgressBar1.Value = 0
         client = New WebClient()
         client.DownloadFileAsync(New Uri(Main.link), IO.Path.Combine(Main.save, Main.fname))
     End Sub
