@@ -21,11 +21,12 @@ Public Class MainTests
         Using bitmap As New Drawing.Bitmap(4, 4)
             bitmap.Save(icon)
         End Using
+        Dim iconUrl = New Uri(icon).AbsoluteUri
         Dim programs = Path.Combine(dir, "programs")
         File.WriteAllLines(programs, {
-            "First", "First's description", "1.0", "file:///first.zip", "first.zip", New Uri(icon).AbsoluteUri,
-            "Second", "Second's description", "2.5", "file:///second.zip", "second.zip", New Uri(icon).AbsoluteUri,
-            "Third", "Third's description", "3.1", "file:///third.zip", "third.zip", New Uri(icon).AbsoluteUri})
+            "First", "First's description", "1.0", "file:///first.zip", "first.zip", iconUrl,
+            "Second", "Second's description", "2.5", "file:///second.zip", "second.zip", iconUrl,
+            "Third", "Third's description", "3.1", "file:///third.zip", "third.zip", iconUrl})
         UpdatesPack.My.Settings.Item("ProgramsUrl") = New Uri(programs).AbsoluteUri
         Dim main = UpdatesPack.My.Forms.Main
 
