@@ -12,14 +12,25 @@ Public Class Main
             Dim strUrl As String = My.Settings.ProgramsUrl
             Dim strd As String
             Dim client As WebClient = New WebClient()
-            strd = client.DownloadString(strUrl)
-            ' The download is saved to data.txt and read back as an array of lines.
-            File.WriteAllText(Application.StartupPath & "\data.txt", strd)
-            lines = IO.File.ReadAllLines(Application.StartupPath & "\data.txt")
+            Try
+                strd = client.DownloadString(strUrl)
+            Catch ex As WebException
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                CheckButton.Enabled = True
+                Exit Sub
+            End Try
+            ' The download is saved to data.txt and read back as an array of lines; where the
+            ' program's folder can't be written, the lines are taken from the download itself.
+            Try
+                File.WriteAllText(Application.StartupPath & "\data.txt", strd)
+                lines = IO.File.ReadAllLines(Application.StartupPath & "\data.txt")
+            Catch ex As UnauthorizedAccessException
+                lines = strd.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+            End Try
 
             programslist.Items.Clear()
 
-            For i As Integer = 0 To CInt(lines.Length / 6 - 1)
+            For i As Integer = 0 To lines.Length \ 6 - 1
                 programslist.Items.Add(lines(i * 6))
             Next
             CheckButton.Enabled = True
@@ -41,10 +52,17 @@ Public Class Main
             link = lines(strnm * 6 + 3).ToString
             fname = lines(strnm * 6 + 4).ToString
 
-            Dim client As WebClient = New WebClient()
-            Dim Bytes() As Byte = client.DownloadData(lines(strnm * 6 + 5))
-            Dim ms As MemoryStream = New MemoryStream(Bytes)
-            iconpicture.BackgroundImage = New Bitmap(ms)
+            Try
+                Using client As WebClient = New WebClient()
+                    Dim Bytes() As Byte = client.DownloadData(lines(strnm * 6 + 5))
+                    Dim ms As MemoryStream = New MemoryStream(Bytes)
+                    iconpicture.BackgroundImage?.Dispose()
+                    iconpicture.BackgroundImage = Image.FromStream(ms)
+                End Using
+            Catch ex As Exception
+                ' A missing, broken or non-image icon leaves the picture empty.
+                iconpicture.BackgroundImage = Nothing
+            End Try
         End If
     End Sub
 

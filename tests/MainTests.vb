@@ -5,6 +5,23 @@ Public Class MainTests
         Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
     End Function
 
+    ' Runs the action, closing each message box that it opens, and gives their titles.
+    Private Shared Function MessageBoxesDuring(action As Action) As List(Of String)
+        Dim titles As New List(Of String)
+        Using timer As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
+                                           If TypeOf form Is UpdatesPack.Main Then Continue For
+                                           titles.Add(form.Text)
+                                           form.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return titles
+    End Function
+
     <Fact>
     Public Sub MainWindowLoadsWithItsControlsAndIcon()
         Dim main = UpdatesPack.My.Forms.Main
@@ -24,16 +41,31 @@ Public Class MainTests
         Dim iconUrl = New Uri(icon).AbsoluteUri
         Dim programs = Path.Combine(dir, "programs")
         File.WriteAllLines(programs, {
-            "First", "First's description", "1.0", "file:///first.zip", "first.zip", iconUrl,
+            "First", "First's description", "1.0", "file:///first.zip", "first.zip", New Uri(Path.Combine(dir, "missing.png")).AbsoluteUri,
             "Second", "Second's description", "2.5", "file:///second.zip", "second.zip", iconUrl,
-            "Third", "Third's description", "3.1", "file:///third.zip", "third.zip", iconUrl})
-        UpdatesPack.My.Settings.Item("ProgramsUrl") = New Uri(programs).AbsoluteUri
+            "Third", "Third's description", "3.1", "file:///third.zip", "third.zip", New Uri(programs).AbsoluteUri})
         Dim main = UpdatesPack.My.Forms.Main
-
         main.Show()
+
+        UpdatesPack.My.Settings.Item("ProgramsUrl") = New Uri(Path.Combine(dir, "missing")).AbsoluteUri
+        Assert.Equal({"Error"}, MessageBoxesDuring(AddressOf main.CheckButton.PerformClick))
+        Assert.True(main.CheckButton.Enabled)
+
+        UpdatesPack.My.Settings.Item("ProgramsUrl") = New Uri(programs).AbsoluteUri
+        ' A folder in data.txt's place can't be written, as a program folder the user can't write to.
+        Dim data = Path.Combine(Windows.Forms.Application.StartupPath, "data.txt")
+        File.Delete(data)
+        Directory.CreateDirectory(data)
+        Try
+            main.CheckButton.PerformClick()
+        Finally
+            Directory.Delete(data)
+        End Try
+        Assert.Equal({"First", "Second", "Third"}, main.programslist.Items.Cast(Of String))
+
         main.CheckButton.PerformClick()
         Assert.Equal({"First", "Second", "Third"}, main.programslist.Items.Cast(Of String))
-        Assert.Equal(File.ReadAllText(programs), File.ReadAllText(Path.Combine(Windows.Forms.Application.StartupPath, "data.txt")))
+        Assert.Equal(File.ReadAllText(programs), File.ReadAllText(data))
 
         main.programslist.SelectedIndex = 1
         Assert.Equal("Second's description", main.desctext.Text)
@@ -41,6 +73,14 @@ Public Class MainTests
         Assert.Equal("file:///second.zip", main.link)
         Assert.Equal("second.zip", main.fname)
         Assert.NotNull(main.iconpicture.BackgroundImage)
+
+        ' An icon that is missing or not an image leaves the picture empty.
+        main.programslist.SelectedIndex = 2
+        Assert.Equal("Third's description", main.desctext.Text)
+        Assert.Null(main.iconpicture.BackgroundImage)
+        main.programslist.SelectedIndex = 1
+        main.programslist.SelectedIndex = 0
+        Assert.Null(main.iconpicture.BackgroundImage)
     End Sub
 
     <Fact>
