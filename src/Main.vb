@@ -44,18 +44,17 @@ Public Class Main
         ' Clearing the list in Checking_Click raises this event with no items, and this check
         ' skips it.
         If programslist.Items.Count > 0 Then
-            Dim strnm As Integer = CInt(programslist.SelectedIndex)
+            Dim index As Integer = programslist.SelectedIndex
             ' Offsets 1 to 5 of a record hold the description, build, link, file name and icon
             ' URL, in that order.
-            desctext.Text = lines(strnm * 6 + 1)
-            latestbuildlabel.Text = "Latest Build: " & lines(strnm * 6 + 2).ToString
-            link = lines(strnm * 6 + 3).ToString
-            fname = lines(strnm * 6 + 4).ToString
+            desctext.Text = lines(index * 6 + 1)
+            latestbuildlabel.Text = "Latest Build: " & lines(index * 6 + 2)
+            link = lines(index * 6 + 3)
+            fname = lines(index * 6 + 4)
 
             Try
                 Using client As WebClient = New WebClient()
-                    Dim Bytes() As Byte = client.DownloadData(lines(strnm * 6 + 5))
-                    Dim ms As MemoryStream = New MemoryStream(Bytes)
+                    Dim ms As MemoryStream = New MemoryStream(client.DownloadData(lines(index * 6 + 5)))
                     iconpicture.BackgroundImage?.Dispose()
                     iconpicture.BackgroundImage = Image.FromStream(ms)
                 End Using
