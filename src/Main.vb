@@ -6,14 +6,13 @@ Public Class Main
     Public link As String = ""
     Public save As String = ""
     Public fname As String = ""
-    Private Sub Checking_Click(sender As Object, e As EventArgs) Handles CheckButton.Click
+    Private Sub CheckButton_Click(sender As Object, e As EventArgs) Handles CheckButton.Click
         If My.Computer.Network.IsAvailable Then
             CheckButton.Enabled = False
-            Dim strUrl As String = My.Settings.ProgramsUrl
-            Dim strd As String
+            Dim programs As String
             Dim client As WebClient = New WebClient()
             Try
-                strd = client.DownloadString(strUrl)
+                programs = client.DownloadString(My.Settings.ProgramsUrl)
             Catch ex As WebException
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
                 CheckButton.Enabled = True
@@ -22,10 +21,10 @@ Public Class Main
             ' The download is saved to data.txt and read back as an array of lines; where the
             ' program's folder can't be written, the lines are taken from the download itself.
             Try
-                File.WriteAllText(Application.StartupPath & "\data.txt", strd)
-                lines = IO.File.ReadAllLines(Application.StartupPath & "\data.txt")
+                File.WriteAllText(Application.StartupPath & "\data.txt", programs)
+                lines = File.ReadAllLines(Application.StartupPath & "\data.txt")
             Catch ex As UnauthorizedAccessException
-                lines = strd.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+                lines = programs.Split({vbCrLf, vbLf}, StringSplitOptions.None)
             End Try
 
             programslist.Items.Clear()
@@ -41,7 +40,7 @@ Public Class Main
     End Sub
 
     Private Sub programslist_SelectedIndexChanged(sender As Object, e As EventArgs) Handles programslist.SelectedIndexChanged
-        ' Clearing the list in Checking_Click raises this event with no items, and this check
+        ' Clearing the list in CheckButton_Click raises this event with no items, and this check
         ' skips it.
         If programslist.Items.Count > 0 Then
             Dim index As Integer = programslist.SelectedIndex
