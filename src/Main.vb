@@ -51,10 +51,10 @@ Public Class Main
             link = lines(index * 6 + 3)
             fname = lines(index * 6 + 4)
 
+            iconpicture.BackgroundImage?.Dispose()
             Try
                 Using client As WebClient = New WebClient()
                     Dim ms As MemoryStream = New MemoryStream(client.DownloadData(lines(index * 6 + 5)))
-                    iconpicture.BackgroundImage?.Dispose()
                     iconpicture.BackgroundImage = Image.FromStream(ms)
                 End Using
             Catch ex As Exception
